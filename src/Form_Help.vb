@@ -1,9 +1,8 @@
 Public Class Form_Help
 
     Private Sub Form_Help_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Builds the about text at load time, replacing the designer placeholder; FormMain.Version
-        ' and FormMain.Vdate are joined with no separator between them.
-        Label1.Text = "Serial Port Relay program   " & FormMain.Version & FormMain.Vdate & vbCrLf & _
+        ' Builds the about text at load time, replacing the designer placeholder.
+        Label1.Text = "Serial Port Relay program   " & FormMain.Version & " " & FormMain.Vdate & vbCrLf & _
                       "Written by: Jane Doe" & vbCrLf & _
                       "Northgate Lab  http://northgate.example" & vbCrLf & vbCrLf & _
                       "Program will relay data between 2 serial com ports allowing you to change the settings on the " & vbCrLf & _
