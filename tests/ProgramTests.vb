@@ -1,9 +1,5 @@
 Public Class ProgramTests
-    Implements IDisposable
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Ui.Run(AddressOf Ui.CloseAll)
-    End Sub
+    Inherits FormTests
 
     <Fact>
     Public Sub LoadFillsListsAndCopiesSavedChoicesOntoPorts()
@@ -65,8 +61,6 @@ Public Class ProgramTests
     <Fact>
     Public Sub ExitAnsweredNoKeepsSettingsAndCloseBoxSavesThem()
         Ui.Run(Sub()
-                   App.Settings.SCbaud = 14
-                   App.Settings.Save()
                    Dim main = App.Forms.FormMain
                    main.Show()
                    main.ComboBoxBaud1.SelectedIndex = 3

@@ -78,3 +78,17 @@ Module Ui
     End Sub
 
 End Module
+
+''' <summary>Starts each test from the default settings and leaves no form open after it.</summary>
+Public MustInherit Class FormTests
+    Implements IDisposable
+
+    Protected Sub New()
+        App.Settings.Reset()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.Run(AddressOf Ui.CloseAll)
+    End Sub
+
+End Class
