@@ -8,8 +8,7 @@ Public Class ProgramTests
                    App.Settings.APparity = 2
                    App.Settings.SCcom = 4
                    App.Settings.Save()
-                   Dim main = App.Forms.FormMain
-                   main.Show()
+                   Dim main = Ui.ShowMain()
                    Assert.Equal(255, main.ComboBoxSC.Items.Count)
                    Assert.Equal("COM5", main.ComboBoxSC.Text)
                    Assert.Equal(20, main.ComboBoxBaud.Items.Count)
@@ -24,8 +23,7 @@ Public Class ProgramTests
     <Fact>
     Public Sub TopMostFollowsItsCheckBox()
         Ui.Run(Sub()
-                   Dim main = App.Forms.FormMain
-                   main.Show()
+                   Dim main = Ui.ShowMain()
                    main.CheckBoxTop.Checked = True
                    Assert.True(main.TopMost)
                    main.CheckBoxTop.Checked = False
@@ -36,8 +34,7 @@ Public Class ProgramTests
     <Fact>
     Public Sub ListComsShowsEachSystemPortOnce()
         Ui.Run(Sub()
-                   Dim main = App.Forms.FormMain
-                   main.Show()
+                   Dim main = Ui.ShowMain()
                    main.ButtonGetCom.PerformClick()
                    main.ButtonGetCom.PerformClick()
                    Assert.True(App.Forms.Form_Ports.Visible)
@@ -48,8 +45,7 @@ Public Class ProgramTests
     <Fact>
     Public Sub HelpAboutShowsPictureAndVersion()
         Ui.Run(Sub()
-                   Dim main = App.Forms.FormMain
-                   main.Show()
+                   Dim main = Ui.ShowMain()
                    Ui.Click(main.LabelHelp)
                    Dim help = App.Forms.Form_Help
                    Assert.True(help.Visible)
@@ -61,16 +57,14 @@ Public Class ProgramTests
     <Fact>
     Public Sub ExitAnsweredNoKeepsSettingsAndCloseBoxSavesThem()
         Ui.Run(Sub()
-                   Dim main = App.Forms.FormMain
-                   main.Show()
+                   Dim main = Ui.ShowMain()
                    main.ComboBoxBaud1.SelectedIndex = 3
                    Assert.Equal("Serial Port Relay", Ui.AnswerMessageBox(DialogResult.No, AddressOf main.ButtonExit.PerformClick))
                    Assert.True(main.IsDisposed)
                    App.Settings.Reload()
                    Assert.Equal(14, App.Settings.SCbaud)
 
-                   main = App.Forms.FormMain
-                   main.Show()
+                   main = Ui.ShowMain()
                    main.ComboBoxBaud1.SelectedIndex = 3
                    main.CheckBoxRTS.Checked = True
                    main.Close()

@@ -11,8 +11,7 @@ Public Class RelayTests
 
     ''' <summary>Chooses COM1 as input and COM2 as output and clicks Start.</summary>
     Private Shared Function StartRelay() As Serial_Port_Relay.FormMain
-        Dim main = App.Forms.FormMain
-        main.Show()
+        Dim main = Ui.ShowMain()
         main.ComboBoxSC.SelectedIndex = 0
         main.ComboBoxAP.SelectedIndex = 1
         Assert.Null(Ui.AnswerMessageBox(DialogResult.OK, AddressOf main.ButtonStart.PerformClick))
@@ -67,8 +66,7 @@ Public Class RelayTests
     <Fact>
     Public Sub EachBoxsChoicesReachItsOwnPort()
         Ui.Run(Sub()
-                   Dim main = App.Forms.FormMain
-                   main.Show()
+                   Dim main = Ui.ShowMain()
                    main.ComboBoxBaud.SelectedIndex = 16
                    main.ComboBoxParity.SelectedIndex = 1
                    main.ComboBoxFlow.SelectedIndex = 2
@@ -90,8 +88,7 @@ Public Class RelayTests
     <Fact>
     Public Sub StartWithMissingOutputPortShowsErrorAndLeavesBothClosed()
         Ui.Run(Sub()
-                   Dim main = App.Forms.FormMain
-                   main.Show()
+                   Dim main = Ui.ShowMain()
                    main.ComboBoxSC.SelectedIndex = 0
                    main.ComboBoxAP.SelectedIndex = 2
                    Assert.Equal("Serail port error", Ui.AnswerMessageBox(DialogResult.OK, AddressOf main.ButtonStart.PerformClick))

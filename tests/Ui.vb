@@ -34,6 +34,12 @@ Module Ui
         If failure IsNot Nothing Then failure.Throw()
     End Sub
 
+    ''' <summary>Shows the main form's default instance, as the program's start does.</summary>
+    Function ShowMain() As Serial_Port_Relay.FormMain
+        App.Forms.FormMain.Show()
+        Return App.Forms.FormMain
+    End Function
+
     ''' <summary>Pumps messages until the condition holds; False when it still fails after ms.</summary>
     Function WaitUntil(condition As Func(Of Boolean), Optional ms As Integer = 3000) As Boolean
         Dim watch = Stopwatch.StartNew()
