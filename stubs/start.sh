@@ -1,9 +1,10 @@
 #!/usr/bin/env bash
 # Starts Serial Port Relay under Mono on two virtual serial ports, with the stand-ins in this folder:
-# modemlines.c (the modem lines of a pseudo-terminal) and ReceiveEvents (the ports' receive events).
-# The ports are socat pairs made in run/ at the top of the checkout: the program's COM1 with its far
-# end run/COM1-far, and COM2 with run/COM2-far. Choose COM1 as input and COM2 as output and click
-# Start: what is written to run/COM1-far comes out of run/COM2-far, and the other way round.
+# modemlines.c (the modem lines and line settings of a pseudo-terminal) and ReceiveEvents (the ports'
+# receive events). The ports are socat pairs made in run/ at the top of the checkout: the program's
+# COM1 with its far end run/COM1-far, and COM2 with run/COM2-far. Choose COM1 as input and COM2 as
+# output and click Start: what is written to run/COM1-far comes out of run/COM2-far, and the other way
+# round.
 set -euo pipefail
 root=$(cd "$(dirname "$0")/.." && pwd)
 dotnet build -nologo -v q "$root/src/SerialPortRelay.vbproj"

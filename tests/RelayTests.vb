@@ -67,14 +67,14 @@ Public Class RelayTests
     Public Sub EachBoxsChoicesReachItsOwnPort()
         Ui.Run(Sub()
                    Dim main = Ui.ShowMain()
-                   main.ComboBoxBaud.SelectedIndex = 16
+                   main.ComboBoxBaud.SelectedIndex = 15
                    main.ComboBoxParity.SelectedIndex = 1
                    main.ComboBoxFlow.SelectedIndex = 2
                    main.ComboBoxBaud1.SelectedIndex = 5
-                   main.ComboBoxParity1.SelectedIndex = 4
+                   main.ComboBoxParity1.SelectedIndex = 2
                    main.ComboBoxFlow1.SelectedIndex = 1
-                   Assert.Equal({19200, Parity.Odd, Handshake.RequestToSend}, {main.SerialPort2.BaudRate, main.SerialPort2.Parity, main.SerialPort2.Handshake})
-                   Assert.Equal({300, Parity.Space, Handshake.XOnXOff}, {main.SerialPort1.BaudRate, main.SerialPort1.Parity, main.SerialPort1.Handshake})
+                   Assert.Equal({14400, Parity.Odd, Handshake.RequestToSend}, {main.SerialPort2.BaudRate, main.SerialPort2.Parity, main.SerialPort2.Handshake})
+                   Assert.Equal({300, Parity.Even, Handshake.XOnXOff}, {main.SerialPort1.BaudRate, main.SerialPort1.Parity, main.SerialPort1.Handshake})
                    main.CheckBoxDTR.Checked = True
                    main.CheckBoxRTS1.Checked = True
                    Assert.Equal({True, False}, {main.SerialPort2.DtrEnable, main.SerialPort2.RtsEnable})
@@ -82,6 +82,13 @@ Public Class RelayTests
                    main.CheckBoxRTS.Checked = True
                    main.CheckBoxDTR1.Checked = True
                    Assert.Equal({True, True, True, True}, {main.SerialPort2.DtrEnable, main.SerialPort2.RtsEnable, main.SerialPort1.DtrEnable, main.SerialPort1.RtsEnable})
+                   StartRelay()
+                   Far1.Write("odd")
+                   Assert.Equal("odd", NullModems.Receive(Far2, 3))
+                   Far2.Write("even")
+                   Assert.Equal("even", NullModems.Receive(Far1, 4))
+                   main.ButtonStart.PerformClick()
+                   Assert.False(main.SerialPort1.IsOpen Or main.SerialPort2.IsOpen)
                End Sub)
     End Sub
 
