@@ -44,9 +44,9 @@ Public Class ReceiveEvents
                         End If
                     Next
                 Next
-            Catch ex As Exception
-                ' A form or port closed while it was looked at, or a handler failed, as it might on
-                ' the driver's event thread: look again.
+            Catch ex As Exception When TypeOf ex IsNot TargetInvocationException
+                ' A form or port closed while it was looked at: look again. A handler's exception
+                ' is left unhandled, as on the driver's event thread, and ends the program.
             End Try
             Thread.Sleep(10)
         Loop
