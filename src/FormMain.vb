@@ -38,6 +38,11 @@ Public Class FormMain
         ' The off color is taken from the designer color so it matches the untouched label.
         ColorOff = LabelS1.BackColor
 
+        ' Latin-1 reads each byte as one character and writes it back as the same byte, so data
+        ' above 127 is relayed unchanged.
+        SerialPort1.Encoding = System.Text.Encoding.GetEncoding(28591)
+        SerialPort2.Encoding = SerialPort1.Encoding
+
         ' Create list of COM ports
         Dim i As Integer
         ' The list is fixed whatever exists: index n holds "COM" & (n + 1), which is what the
@@ -211,20 +216,26 @@ Public Class FormMain
     Private Sub SerialPort1_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
 
         ' This runs on the port's event thread, not the UI thread. Data is forwarded at once, and
-        ' the monitor buffer only gets a copy.
+        ' the monitor buffer gets a copy only while the monitor's timer runs to empty it. The other
+        ' port is closed while a failed Start shows its error, and during Stop.
         Dim DataTemp As String = SerialPort1.ReadExisting
-        SerialPort2.Write(DataTemp)
+        If SerialPort2.IsOpen Then SerialPort2.Write(DataTemp)
 
-        DataIn = DataIn & DataTemp
+        ' The lock keeps a monitor tick from emptying the buffer between this read and write.
+        SyncLock Me
+            If TimerMonitor.Enabled Then DataIn = DataIn & DataTemp
+        End SyncLock
         CountSC1 += 1
     End Sub
 
     Private Sub SerialPort2_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort2.DataReceived
 
         Dim DataTemp As String = SerialPort2.ReadExisting
-        SerialPort1.Write(DataTemp)
+        If SerialPort1.IsOpen Then SerialPort1.Write(DataTemp)
 
-        DataOut = DataOut & DataTemp
+        SyncLock Me
+            If TimerMonitor.Enabled Then DataOut = DataOut & DataTemp
+        End SyncLock
         CountAP2 += 1
     End Sub
 
@@ -416,7 +427,7 @@ Public Class FormMain
                 End If
 
                 If p1 > 0 Then
-                    p2 = InStr(name, ")")
+                    p2 = InStr(p1, name, ")")
 
                     ' Example: "USB Serial Port (COM3)" gives p1 = 17, p2 = 22 and the entry "COM3
                     ' USB Serial Port". The port name comes first so Split below can match it.
@@ -484,14 +495,18 @@ Public Class FormMain
             Form_Monitor.RichTextBox1.SelectionColor = Color.DarkGreen ' The color you want the next text to be
             ' SelectedText inserts at the current selection, so text lands wherever the caret sits
             ' in the box.
-            Form_Monitor.RichTextBox1.SelectedText = DataIn & vbCrLf
-            DataIn = ""
+            SyncLock Me
+                Form_Monitor.RichTextBox1.SelectedText = DataIn & vbCrLf
+                DataIn = ""
+            End SyncLock
         End If
 
         If DataOut.Length > 0 Then
             Form_Monitor.RichTextBox1.SelectionColor = Color.DarkRed ' The color you want the next text to be
-            Form_Monitor.RichTextBox1.SelectedText = DataOut & vbCrLf
-            DataOut = ""
+            SyncLock Me
+                Form_Monitor.RichTextBox1.SelectedText = DataOut & vbCrLf
+                DataOut = ""
+            End SyncLock
         End If
 
 

@@ -36,8 +36,9 @@ Public Class NullModems
         Do Until IO.File.Exists(name) OrElse watch.ElapsedMilliseconds > 5000
             Thread.Sleep(20)
         Loop
-        ' With no timeout, Mono's ReadExisting waits for data when there is none.
-        Dim port As New SerialPort(name) With {.ReadTimeout = 1000}
+        ' With no timeout, Mono's ReadExisting waits for data when there is none. Latin-1 writes
+        ' and reads each character as one byte.
+        Dim port As New SerialPort(name) With {.ReadTimeout = 1000, .Encoding = Text.Encoding.GetEncoding(28591)}
         port.Open()
         Return port
     End Function

@@ -24,8 +24,8 @@ Public Class RelayTests
         Ui.Run(Sub()
                    Dim main = StartRelay()
                    Dim off = main.LabelS1.BackColor
-                   Far1.Write("from device")
-                   Assert.Equal("from device", NullModems.Receive(Far2, 11))
+                   Far1.Write("from device " & ChrW(&H80) & ChrW(&HFF))
+                   Assert.Equal("from device " & ChrW(&H80) & ChrW(&HFF), NullModems.Receive(Far2, 14))
                    Assert.True(Ui.WaitUntil(Function() main.LabelS1.BackColor = Color.Lime AndAlso main.LabelS3.BackColor = Color.Red))
                    Assert.True(Ui.WaitUntil(Function() main.LabelS1.BackColor = off AndAlso main.LabelS3.BackColor = off))
 
@@ -98,7 +98,9 @@ Public Class RelayTests
                    Dim main = Ui.ShowMain()
                    main.ComboBoxSC.SelectedIndex = 0
                    main.ComboBoxAP.SelectedIndex = 2
-                   Assert.Equal("Serail port error", Ui.AnswerMessageBox(DialogResult.OK, AddressOf main.ButtonStart.PerformClick))
+                   ' Data that reaches the input port while the error shows has nowhere to go.
+                   Far1.Write("meanwhile")
+                   Assert.Equal("Serail port error", Ui.AnswerMessageBox(DialogResult.OK, AddressOf main.ButtonStart.PerformClick, Function() main.SerialPort1.BytesToRead = 0))
                    Assert.False(main.SerialPort1.IsOpen Or main.SerialPort2.IsOpen)
                    Assert.True(main.ComboBoxSC.Enabled)
                    Assert.Equal("Start", main.ButtonStart.Text)

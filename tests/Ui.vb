@@ -57,13 +57,14 @@ Module Ui
     End Sub
 
     ''' <summary>
-    ''' Does the action, answering the message box it shows with the button named as the result,
-    ''' and returns the box's caption (Nothing when no box showed).
+    ''' Does the action, answering the message box it shows with the button named as the result
+    ''' once answerWhen holds, and returns the box's caption (Nothing when no box showed).
     ''' </summary>
-    Function AnswerMessageBox(result As DialogResult, action As Action) As String
+    Function AnswerMessageBox(result As DialogResult, action As Action, Optional answerWhen As Func(Of Boolean) = Nothing) As String
         Dim caption As String = Nothing
         Using timer As New Windows.Forms.Timer With {.Interval = 100}
             AddHandler timer.Tick, Sub()
+                                       If answerWhen IsNot Nothing AndAlso Not answerWhen() Then Return
                                        For Each box In Application.OpenForms.OfType(Of Form)().Where(Function(f) f.Modal).ToList()
                                            caption = box.Text
                                            box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = result.ToString()).PerformClick()
