@@ -221,7 +221,7 @@ Public Class FormMain
         Dim DataTemp As String = SerialPort1.ReadExisting
         If SerialPort2.IsOpen Then SerialPort2.Write(DataTemp)
 
-        ' The lock keeps a monitor tick from emptying the buffer between this read and write.
+        ' The lock keeps a monitor tick from emptying the buffer in the middle of this append.
         SyncLock Me
             If TimerMonitor.Enabled Then DataIn = DataIn & DataTemp
         End SyncLock
