@@ -204,10 +204,10 @@ Public Class FormMain
     Private Sub ButtonExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonExit.Click
 
         ' Do you want to save the settings before you exit question
-        Dim YpN As String
-        YpN = MsgBox("Save settings", vbYesNo, "Serial Port Relay")
+        Dim Answer As MsgBoxResult
+        Answer = MsgBox("Save settings", vbYesNo, "Serial Port Relay")
         ' Only this path can skip saving. Closing by the window's close box always saves.
-        If YpN = vbNo Then SaveOnExit = False
+        If Answer = vbNo Then SaveOnExit = False
         ' This raises FormClosing, which closes the ports and saves.
         Application.Exit()
 
