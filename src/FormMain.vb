@@ -434,11 +434,11 @@ Public Class FormMain
                     names.Add(Mid(name, p1 + 1, p2 - p1 - 1) & "     " & Mid(name, 1, p1 - 2))
                 End If
             Next
-            Dim leng As Integer
+            Dim index As Integer
             ' This is a plain string sort, so "COM10" lists before "COM2".
             names.Sort() 'display name and port sorted acen
-            For leng = 0 To names.Count - 1
-                Form_Ports.ListBox1.Items.Add(names.Item(leng))
+            For index = 0 To names.Count - 1
+                Form_Ports.ListBox1.Items.Add(names.Item(index))
             Next
         Catch
         End Try
